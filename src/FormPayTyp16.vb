@@ -57,7 +57,7 @@ Partial Public Class FormPayTyp16
 
     Public Overridable Shadows ReadOnly Property CancelWasPressed() As Boolean
         Get
-            Return True
+            Return mbCancel
         End Get
     End Property
     '------------------------------------------------------------------------------------------------------------------------------------------------
@@ -65,12 +65,13 @@ Partial Public Class FormPayTyp16
     Protected Overridable Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         ' The flag is set before the overridable hook runs, so an override can rely on it.
         mbCancel = True
-        ' cmdCancelClick is empty here; derived forms override it to act on the cancel.
+        ' cmdCancelClick closes the form; derived forms override it to act on the cancel.
         Call cmdCancelClick(sender, e) 'aufrufen des eigentlichen Cancel-Events
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------------------------
     'Standard Abbruch-Button-Click Event ist an das From-CLose gebunden
     Protected Overridable Sub cmdCancelClick(sender As Object, e As EventArgs)
+        Me.Close()
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------------------------
     Protected Overridable Sub FormPayTyp16_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Leave

@@ -43,6 +43,22 @@ Partial Public Class FormPayTyp3
         FormPayTyp3_KeyPress(Keys.Escape)
     End Sub
 
+    Protected Overridable Sub FormPayTyp3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+        Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
+        FormPayTyp3_KeyPress(KeyAscii)
+    End Sub
+
+    Protected Overridable Sub FormPayTyp3_KeyPress(ByVal KeyAscii As Short)
+        Select Case KeyAscii
+            Case Keys.Escape
+                AllOK = False
+                SetFormVisible(False)
+            Case 0, Keys.Return
+                AllOK = True
+                SetFormVisible(False)
+        End Select
+    End Sub
+
     Protected Overridable Sub FormPayTyp3_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Errors are skipped so a failed icon load neither aborts the form load nor skips the
         ' debug output.

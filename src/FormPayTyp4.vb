@@ -29,6 +29,22 @@ Partial Public Class FormPayTyp4
         FormPayTyp4_KeyPress(Keys.Escape)
     End Sub
 
+    Protected Overridable Sub FormPayTyp4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+        Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
+        FormPayTyp4_KeyPress(KeyAscii)
+    End Sub
+
+    Protected Overridable Sub FormPayTyp4_KeyPress(ByVal KeyAscii As Short)
+        Select Case KeyAscii
+            Case Keys.Escape
+                AllOK = False
+                SetFormVisible(False)
+            Case 0, Keys.Return
+                AllOK = True
+                SetFormVisible(False)
+        End Select
+    End Sub
+
     Protected Overridable Sub FormPayTyp4_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         Me.Icon = My.Resources.appicon.ToIcon

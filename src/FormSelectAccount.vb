@@ -5,6 +5,11 @@ Partial Public Class FormSelectAccount
 
     Private adh_Rectype As UtilAllPosModuls.adhTypeRect
     Public myLoyaltyClient As TPLoyaltyCoreAPIClient
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
     '-------------------------------------------------------------------------------------
     Private Sub Exiting()
         ' Closing operation is generally aborted with e.Cancel set to true.
@@ -40,6 +45,9 @@ Partial Public Class FormSelectAccount
 
     '--------------------------------------------------------------------------------
         Protected Overridable Sub cmdOK_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdNext.Click
+            ' The caller reads the chosen account at bscAccValues.Current.
+            AllOK = True
+            Me.Close()
         End Sub
     '----------------------------------------------------------------
         Protected Overridable Sub FormDiscount_Closed(eventSender As System.Object, eventArgs As System.EventArgs)

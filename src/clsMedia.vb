@@ -7,8 +7,8 @@ Imports ZalviBex.Enterprise.Loyalty.Web.Services.CoreAPI
 ''' <summary>
 ''' Shared state and overridable steps for tender handling. Every step here succeeds or yields
 ''' Nothing or 0 without reading its arguments, so a tender type is accepted until a derived
-''' class overrides the matching step. No constructor is shown, so every field starts at its
-''' type default: Nothing for forms, objects and strings, False for flags, 0 for numbers.
+''' class overrides the matching step. The constructor sets m_Parameter to the default values;
+''' every other field starts at its type default.
 ''' </summary>
 Public Class clsMedia
     'dimensions for class form object
@@ -68,8 +68,7 @@ Public Class clsMedia
 
     ''' <summary>
     ''' As a Structure, Parameter is copied on assignment and when passed ByVal, so changing a
-    ''' copy leaves m_Parameter as it was. Its Boolean fields start False, the opposite of
-    ''' ALLOW_PAY_ON_ACCOUNT and ALLOW_DEFERRED_PAYMENT, until something assigns them.
+    ''' copy leaves m_Parameter as it was.
     ''' </summary>
     Public Structure Parameter
         Public m_bAllowPayOnAccount As Boolean
@@ -90,52 +89,41 @@ Public Class clsMedia
 
     Protected Const m_szConfigFile As String = "iCash.xml"
 
-    ''' <summary>
-    ''' The getter always returns ALLOW_PAY_ON_ACCOUNT and the setter throws its value away.
-    ''' Assigning this property changes nothing unless a derived class overrides both accessors.
-    ''' It is not backed by m_Parameter.m_bAllowPayOnAccount, so the two can disagree.
-    ''' </summary>
+    Public Sub New()
+        m_Parameter.m_bAllowPayOnAccount = ALLOW_PAY_ON_ACCOUNT
+        m_Parameter.m_bAllowDeferredPayment = ALLOW_DEFERRED_PAYMENT
+    End Sub
+
     Protected Overridable Property bAllowPayOnAccount() As Boolean
         Get
-            Return ALLOW_PAY_ON_ACCOUNT
+            Return m_Parameter.m_bAllowPayOnAccount
         End Get
         Set(Value As Boolean)
+            m_Parameter.m_bAllowPayOnAccount = Value
         End Set
     End Property
 
-    ''' <summary>
-    ''' The getter always returns ALLOW_DEFERRED_PAYMENT and the setter throws its value away.
-    ''' Assigning has no effect until both accessors are overridden.
-    ''' m_Parameter.m_bAllowDeferredPayment is neither read nor written here.
-    ''' </summary>
     Protected Overridable Property bAllowDeferredPayment() As Boolean
         Get
-            Return ALLOW_DEFERRED_PAYMENT
+            Return m_Parameter.m_bAllowDeferredPayment
         End Get
         Set(Value As Boolean)
+            m_Parameter.m_bAllowDeferredPayment = Value
         End Set
     End Property
 
-    ''' <summary>
-    ''' Returns Nothing and drops any assigned client. It never touches m_LoyClient, so code
-    ''' that sets the property and later reads the field, or the reverse, sees different objects
-    ''' unless an override links them.
-    ''' </summary>
     Protected Overridable Property LoyClient As TPLoyaltyCoreAPIClient
         Get
-            Return Nothing
+            Return m_LoyClient
         End Get
         Set
+            m_LoyClient = Value
         End Set
     End Property
 
-    ''' <summary>
-    ''' Returns Nothing here, not m_szUniqueTransactionID, so callers must cope with a Nothing
-    ''' ID.
-    ''' </summary>
     Protected Overridable ReadOnly Property szTransactionID As String
         Get
-            Return Nothing
+            Return m_szUniqueTransactionID
         End Get
     End Property
 
@@ -159,20 +147,12 @@ Public Class clsMedia
         Return True
     End Function
 
-    ''' <summary>
-    ''' Returns True for any ModCntr. It does not read the bAllowPayOnAccount property or
-    ''' m_Parameter, so overriding one does not change the others.
-    ''' </summary>
     Public Overridable Function bParamAllowPayOnAccount(ByRef theModCntr As ModCntr) As Boolean
-        Return True
+        Return bAllowPayOnAccount
     End Function
 
-    ''' <summary>
-    ''' Returns True for any ModCntr, independent of the bAllowDeferredPayment property and
-    ''' m_Parameter.
-    ''' </summary>
     Public Overridable Function bParamAllowDeferredPayment(ByRef theModCntr As ModCntr) As Boolean
-        Return True
+        Return bAllowDeferredPayment
     End Function
 
     Protected Overridable Function DoSpecialHandling4LC(ByRef taobj As TA,
@@ -756,19 +736,28 @@ Public Class clsMedia
     End Sub
 
     ''' <summary>
-    ''' Returns Nothing for any value and denomination, so no rounded text is produced until
-    ''' overridden.
+    ''' Rounds to the nearest multiple of dSmallestDenom, halves away from zero, as text in
+    ''' m_CultureInfo, or in the current culture while that is Nothing.
     ''' </summary>
     Public Overridable Function RoundingForSmallestDenomination(dValue As Decimal, dSmallestDenom As Decimal) As String
-        Return Nothing
+        Dim dRounded As Decimal = Math.Round(dValue / dSmallestDenom, MidpointRounding.AwayFromZero) * dSmallestDenom
+        If m_CultureInfo Is Nothing Then
+            Return dRounded.ToString(CultureInfo.CurrentCulture)
+        End If
+        Return dRounded.ToString(m_CultureInfo)
     End Function
 
     ''' <summary>
-    ''' Returns Nothing, not an empty DataTable. Binding it or reading its Rows needs a Nothing
-    ''' check first.
+    ''' One row with AccountType and AccountValue for each account; an empty list gives no rows.
     ''' </summary>
     Public Overridable Function FillAccountValueDatagrid(ListOfTaLoyAccs As List(Of TaLoyAccount)) As DataTable
-        Return Nothing
+        Dim dtAccountValues As New DataTable()
+        dtAccountValues.Columns.Add("AccountType", GetType(String))
+        dtAccountValues.Columns.Add("AccountValue", GetType(Decimal))
+        For Each myTaLoyAcc As TaLoyAccount In ListOfTaLoyAccs
+            dtAccountValues.Rows.Add(myTaLoyAcc.szAccountType, myTaLoyAcc.dAccountValue)
+        Next
+        Return dtAccountValues
     End Function
 
 

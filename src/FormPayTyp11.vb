@@ -1,0 +1,3 @@
+Partial Public Class FormPayTyp11
+    Inherits FormBase
+End Class

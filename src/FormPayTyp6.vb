@@ -1,0 +1,3 @@
+Partial Public Class FormPayTyp6
+    Inherits FormBase
+End Class
