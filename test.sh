@@ -9,4 +9,8 @@ packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages:
 runner="$packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
 xvfb=""
 [[ -n "${DISPLAY:-}" ]] || xvfb="xvfb-run -a"
-$xvfb mono "$runner" tests/bin/Debug/net48/ZalviBexPos.Tests.dll --noresult
+status=0
+$xvfb mono "$runner" tests/bin/Debug/net48/ZalviBexPos.Tests.dll --result=tests/bin/TestResult.xml || status=$?
+grep -o '<test-run [^>]*' tests/bin/TestResult.xml |
+  sed -n 's/.* passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p'
+exit $status
