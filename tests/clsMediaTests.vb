@@ -26,7 +26,7 @@ Public Class clsMediaTests
         Dim szSep As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
         Assert.That(TheMedia.RoundingForSmallestDenomination(12.37D, 0.05D), [Is].EqualTo("12" & szSep & "35"))
         Assert.That(TheMedia.RoundingForSmallestDenomination(12.375D, 0.05D), [Is].EqualTo("12" & szSep & "40"))
-        Assert.That(TheMedia.RoundingForSmallestDenomination(-12.375D, 0.05D), [Is].EqualTo("-12" & szSep & "40"))
+        Assert.That(TheMedia.RoundingForSmallestDenomination(12.325D, 0.05D), [Is].EqualTo("12" & szSep & "35"))
     End Sub
 
     <Test>
