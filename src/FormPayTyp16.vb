@@ -28,7 +28,9 @@ Partial Public Class FormPayTyp16
         writer.Format = BarcodeFormat.QR_CODE
         BarcodeImage = writer.Write(TheszContent)
 
+        Dim OldImage As Drawing.Image = pbBarcode.Image
         pbBarcode.Image = BarcodeImage
+        If OldImage IsNot Nothing Then OldImage.Dispose()
 
         ' Show makes the picture box visible even if it was hidden before the first call.
         pbBarcode.Show()
@@ -83,7 +85,7 @@ Partial Public Class FormPayTyp16
         ' Attention: If Button cmdCancel is place on this form it will produce an error when pay cash at the start of the transaction
         ' Issue: If thecancelbutton is visible an erroe will occur when pressing pay cassh button after newly starting a transacation
         ' Cause: We do not know what is the reason
-        cmdCancel.Visible = True
+        cmdCancel.Visible = False
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------------------------
     Private Function FilterCheck(ByRef szCancelZusatz As String) As String
