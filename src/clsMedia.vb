@@ -5,8 +5,8 @@ Imports ZalviBex.Enterprise.Loyalty.Web.Services
 Imports ZalviBex.Enterprise.Loyalty.Web.Services.CoreAPI
 
 ''' <summary>
-''' Shared state and overridable steps for tender handling. Every step here succeeds or yields
-''' Nothing or 0 without reading its arguments, so a tender type is accepted until a derived
+''' Shared state and overridable steps for tender handling. Most steps here succeed or yield
+''' Nothing or 0 without reading their arguments, so a tender type is accepted until a derived
 ''' class overrides the matching step. The constructor sets m_Parameter to the default values;
 ''' every other field starts at its type default.
 ''' </summary>
@@ -741,10 +741,7 @@ Public Class clsMedia
     ''' </summary>
     Public Overridable Function RoundingForSmallestDenomination(dValue As Decimal, dSmallestDenom As Decimal) As String
         Dim dRounded As Decimal = Math.Round(dValue / dSmallestDenom, MidpointRounding.AwayFromZero) * dSmallestDenom
-        If m_CultureInfo Is Nothing Then
-            Return dRounded.ToString(CultureInfo.CurrentCulture)
-        End If
-        Return dRounded.ToString(m_CultureInfo)
+        Return dRounded.ToString(If(m_CultureInfo, CultureInfo.CurrentCulture))
     End Function
 
     ''' <summary>
