@@ -60,34 +60,22 @@ Partial Public Class FormPayTyp5
     End Sub
 
     Protected Overridable Sub szSeqNmbr_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles szSeqNmbr.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        ' Modifier bits of KeyData start at &H10000, so integer division yields Shift=1, Ctrl=2,
-        ' Alt=4; Ctrl+Shift+A (&H30041) gives 3.
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
 
     End Sub
 
     Protected Overridable Sub szBankNmbr_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles szBankNmbr.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
 
     End Sub
 
     Protected Overridable Sub szAccountNmbr_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles szAccountNmbr.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
 
     End Sub
 
     Protected Overridable Sub szCardNmbr_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles szCardNmbr.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
 
     End Sub
 
     Protected Overridable Sub szDate_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles szDate.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim Shift As Short = eventArgs.KeyData \ &H10000
 
     End Sub
 

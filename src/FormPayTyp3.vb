@@ -73,39 +73,27 @@ Partial Public Class FormPayTyp3
     End Sub
 
     Protected Overridable Sub szAccountNmbr_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles szAccountNmbr.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim newIndex As Short
-        Dim turnFocus As Short
 
     End Sub
 
     Protected Overridable Sub szAccountNmbr_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles szAccountNmbr.KeyPress
-        Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
     End Sub
 
     Protected Overridable Sub szBankNmbr_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles szBankNmbr.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim newIndex As Short
-        Dim turnFocus As Short
 
     End Sub
 
     Protected Overridable Sub szBankNmbr_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles szBankNmbr.KeyPress
-        Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
     End Sub
 
     '##ModelId=3CCB5B900165
     Protected Overridable Sub szChequeNmbr_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles szChequeNmbr.KeyDown
-        Dim KeyCode As Short = eventArgs.KeyCode
-        Dim newIndex As Short
-        Dim turnFocus As Short
 
     End Sub
 
     Protected Overridable Sub szChequeNmbr_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles szChequeNmbr.KeyPress
-        Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
     End Sub
 
