@@ -2,13 +2,13 @@ Imports System.ComponentModel
 
 '--------------------------------------
 'Barcode-Library zxing.dll einbinden
-Imports zxing
-Imports zxing.common
+Imports ZXing
+Imports ZXing.Common
 '--------------------------------------
 
 '=======================================================
 Partial Public Class FormPayTyp16
-    INHERITS ZalviBex.Pos.FormBase
+    Inherits ZalviBex.Pos.FormBase
     Private mbCancel As Boolean
     '------------------------------------------------------------------------------------------------------------------------------------------------
     Private Sub Exiting()
